@@ -97,7 +97,7 @@ Module SrtParser
             Application.DoEvents()
         Loop
         ' The last cue has no following index line, so it is stored here.
-        SRTtitle(RowNUmber) = SRTtmp(1) & " [StartTime] " & SRTtmp(2) & " [EndTime] " & SRTtitle(RowNUmber) & TmpTitle
+        SRTtitle(RowNUmber) = SRTtmp(1) & "^" & SRTtmp(2) & "^" & TmpTitle
         SRTtitle(RowNUmber) = Trim(Left(SRTtitle(RowNUmber), Len(SRTtitle(RowNUmber)) - 6))
 
 

@@ -49,16 +49,17 @@ err_Renamed:
 
     End Sub
     Public Sub recordpre()
-        ' Decrements before showing. After recordnext shows item 3, recordno is 4, so this shows
-        ' item 3 again. A result of 0 or less speaks the notice and shows nothing.
-        recordno = recordno - 1
-        If recordno <= 0 Then
+        ' recordno is one past the item on screen, so the item before it is recordno - 2. Once it is
+        ' shown, recordno is one past it again. A result below 0 speaks the notice and shows nothing.
+        recordno = recordno - 2
+        If recordno < 0 Then
             Voice.Speak("at the begining of course", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             recordno = 0
         Else
             Try
                 Lchinese.Text = Replace(listwords.Items(recordno), "*", vbCrLf)
                 Voice.Speak(Microsoft.VisualBasic.Left(Lchinese.Text, 1), SpeechVoiceSpeakFlags.SVSFlagsAsync)
+                recordno = recordno + 1
             Catch ex As Exception
 
             End Try
@@ -98,14 +99,16 @@ err_Renamed:
         End If
     End Sub
     Public Sub dublrecordpre()
-        recordnodoubel = recordnodoubel - 1
-        If recordnodoubel <= 0 Then
+        ' As in recordpre, the group before the one on screen is recordnodoubel - 2.
+        recordnodoubel = recordnodoubel - 2
+        If recordnodoubel < 0 Then
             Voice.Speak("at the begining of course", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             recordnodoubel = 0
         Else
             Try
                 Label3.Text = Replace(Listgrous.Items(recordnodoubel), "*", vbCrLf)
                 Voice.Speak(Microsoft.VisualBasic.Left(Label3.Text, 2), SpeechVoiceSpeakFlags.SVSFlagsAsync)
+                recordnodoubel = recordnodoubel + 1
             Catch ex As Exception
                 MsgBox(ex.Message)
 
@@ -206,13 +209,14 @@ err_Renamed:
 
     Private Sub Button12_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button12.Click
         'this give pinying to all the data in the doublewors table
+        Dim wordcount As Integer
 
         Try
             MyDataAdapter = New OleDb.OleDbDataAdapter("select * from doubelwords", MyConn)
             MyDataAdapter.Fill(Mdoubleywords, "doubelwords")
-            ' recordcount is the same field recordnext uses as its bound. Fill adds to any rows
-            ' already in Mdoubleywords, so the count includes rows loaded by an earlier fill.
-            recordcount = Mdoubleywords.Tables("doubelwords").Rows.Count
+            ' Fill adds to any rows already in Mdoubleywords, so the count includes rows loaded by an
+            ' earlier fill.
+            wordcount = Mdoubleywords.Tables("doubelwords").Rows.Count
         Catch ex As Exception
 
             MsgBox("服务器连接超时", MsgBoxStyle.OkOnly, "选书数据接收错误")
@@ -220,7 +224,7 @@ err_Renamed:
         End Try
         Try
             MyConn.Open()
-            For i As Integer = 0 To recordcount - 1
+            For i As Integer = 0 To wordcount - 1
                 ' One UPDATE per row, keyed on chinese, so every row sharing a chinese value gets
                 ' the same pin.
                 Dim SQL5 As New OleDb.OleDbCommand("update doubelwords set pin=? where chinese=?", Me.MyConn)
@@ -245,7 +249,7 @@ err_Renamed:
     ''' </summary>
     Private Function pinyingmake(ByVal words As String) As Object
         Dim i As Integer
-        Dim strlength As Integer = Len(Microsoft.VisualBasic.Trim(words))
+        Dim strlength As Integer = Len(Microsoft.VisualBasic.Trim(Replace(words, " ", "")))
         Dim pinyings As Object
         Dim countword As Integer
         Dim rowcount As Integer
@@ -369,7 +373,21 @@ err_Renamed:
             If Texttitle.Text = "" Then Voice.Speak("标题不能为空,文章添加不成功,请检查", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             If Len(Richtrain.Text) > 500 Then Voice.Speak("并且文章长度不能超过500字,文章添加不成功,请检查", SpeechVoiceSpeakFlags.SVSFlagsAsync)
         Else
-
+            Dim cmd As OleDbCommand = New OleDbCommand("insert into arts(title,content) values(?,?)", MyConn)
+            cmd.Parameters.AddWithValue("title", Trim(Texttitle.Text))
+            cmd.Parameters.AddWithValue("content", Richtrain.Text)
+            Try
+                MyConn.Open()
+                cmd.ExecuteNonQuery()
+                MyConn.Close()
+                ' The titles are listed again from the database, the new one with them.
+                MyartsDataSet.Clear()
+                ListView3.Items.Clear()
+                arts()
+            Catch ex As Exception
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
+                MyConn.Close()
+            End Try
 
         End If
         Button15.Text = "添加文章"

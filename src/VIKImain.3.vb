@@ -10,10 +10,9 @@ Partial Public Class VIKImain
 
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim MyConn As New OleDbConnection(ConnStr)
-
         ''消息提示
-        ConnStr = "Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=203.0.113.10;timeout=15"
+        ConnStr = "Provider=SQLOLEDB.1;Password=<password>;User ID=<user>;Initial Catalog=sqlspeechasr;Data Source=" & System.Configuration.ConfigurationManager.AppSettings("feedbackserver") & ";timeout=15"
+        Dim MyConn As New OleDbConnection(ConnStr)
         Dim usersaysmessage As String
         usersaysmessage = Trim(Textopin.Text)
         ' Blank or whitespace-only input is rejected before any connection is opened.
@@ -74,9 +73,9 @@ Partial Public Class VIKImain
         listwords.Items.Clear()
         TextBox1.Text = ""
         For i = 0 To 99
-            ' Random.Next excludes its upper bound, so this draws rows 1 to Count-1 and never row
-            ' 0. Draws are independent, so a word can repeat.
-            index = ra.Next(1, MywordDataset.Tables("pintabel").Rows.Count)
+            ' Random.Next excludes its upper bound, so this draws rows 0 to Count-1. Draws are
+            ' independent, so a word can repeat.
+            index = ra.Next(0, MywordDataset.Tables("pintabel").Rows.Count)
             listwords.Items.Add(MywordDataset.Tables("pintabel").Rows(index)("chinese") & "*" & "[" & MywordDataset.Tables("pintabel").Rows(index)("pin") & "]")
 
             TextBox1.Text = Trim(TextBox1.Text & " " & MywordDataset.Tables("pintabel").Rows(index)("chinese"))
@@ -95,8 +94,8 @@ Partial Public Class VIKImain
         Listgrous.Items.Clear()
         TextBox2.Text = ""
         For i = 0 To 99
-            ' Same draw rule as the single characters: rows 1 to Count-1, repeats allowed.
-            index = ra.Next(1, Mdoubleywords.Tables("doubelwords").Rows.Count)
+            ' Same draw rule as the single characters: rows 0 to Count-1, repeats allowed.
+            index = ra.Next(0, Mdoubleywords.Tables("doubelwords").Rows.Count)
             Listgrous.Items.Add(Mdoubleywords.Tables("doubelwords").Rows(index)("chinese") & "*" & "[" & Mdoubleywords.Tables("doubelwords").Rows(index)("pin") & "]")
 
             TextBox2.Text = Trim(TextBox2.Text & " " & Mdoubleywords.Tables("doubelwords").Rows(index)("chinese"))
@@ -375,8 +374,8 @@ Partial Public Class VIKImain
         Try
 
 
-            ' Stepping back stops once the index reaches 0.
-            If _movieIndex <= 0 Then
+            ' Stepping back stops at cue 1, the first; slot 0 of SRTtitle is empty.
+            If _movieIndex <= 1 Then
                 Voice.Speak("再前面就没有了", 1)
             Else
                 _movieIndex = _movieIndex - 1
@@ -430,13 +429,13 @@ Partial Public Class VIKImain
     ''' <summary>
     ''' Recognition resumes only after the voice finishes speaking.
     ''' </summary>
-    Private Sub Voice_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub Voice_EndStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles Voice.EndStream
         RecoContext.State = SpeechRecoContextState.SRCS_Enabled
 
     End Sub
 
 
-    Private Sub Voice_StartStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub Voice_StartStream(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles Voice.StartStream
         ' Recognition is switched off while the voice speaks so the synthetic speech is not taken
         ' as user input.
         RecoContext.State = SpeechRecoContextState.SRCS_Disabled
@@ -456,7 +455,7 @@ Partial Public Class VIKImain
         GroupBox18.Visible = True
     End Sub
 
-    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click
+    Private Sub Button26_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button26.Click, LinkLabel2.LinkClicked
         Me.Hide()
         NotifyIcon1.Visible = True
         NotifyIcon1.Text = "lorvorio"

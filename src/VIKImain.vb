@@ -50,7 +50,7 @@ Partial Public Class VIKImain
         '系统菜单连接
         Me.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         ' A missing image file throws here, outside the Try below, and stops the rest of Load.
-        Me.BackgroundImage = Bitmap.FromFile(My.Application.Info.DirectoryPath & "\background\back2.png")
+        Me.BackgroundImage = Bitmap.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "background", "back2.png"))
 
         Dim i As Integer = 0
         Dim mycom As New OleDbCommand("select * from software", MyConn)
@@ -127,17 +127,17 @@ Partial Public Class VIKImain
 
     End Sub
 
-    Private Sub RC_Adaptation(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub RC_Adaptation(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles RecoContext.Adaptation
 
     End Sub
 
-    Private Sub RC_AudioLevel(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal AudioLevel As Integer)
+    Private Sub RC_AudioLevel(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal AudioLevel As Integer) Handles RecoContext.AudioLevel
         ' SAPI reports the level as 0 to 100, matching a progress bar's default Maximum; a
         ' narrower range makes this throw.
         pb.Value = AudioLevel
     End Sub
 
-    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Hypothesis(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal Result As SpeechLib.ISpeechRecoResult) Handles RecoContext.Hypothesis
         If TabIndex = 0 Then
             Exit Sub
         End If
@@ -146,7 +146,7 @@ Partial Public Class VIKImain
         WordLabel.Text = Result.PhraseInfo.GetText(0, -1, True)
     End Sub
 
-    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal Result As SpeechLib.ISpeechRecoResult)
+    Private Sub RC_Recognition(ByVal StreamNumber As Integer, ByVal StreamPosition As Object, ByVal RecognitionType As SpeechLib.SpeechRecognitionType, ByVal Result As SpeechLib.ISpeechRecoResult) Handles RecoContext.Recognition
 
         newsid = 0
         respons.Text = ""
@@ -367,11 +367,11 @@ Partial Public Class VIKImain
         Next
     End Sub
 
-    Private Sub RC_SoundEnd(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub RC_SoundEnd(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles RecoContext.SoundEnd
         Button23.Enabled = True '语音识别键恢复
     End Sub
 
-    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object)
+    Private Sub RC_SoundStart(ByVal StreamNumber As Integer, ByVal StreamPosition As Object) Handles RecoContext.SoundStart
         ' Cleared here because the recognition handler and BuildPronunciation fill these per
         ' utterance.
         Label2.Text = ""
@@ -387,14 +387,14 @@ Partial Public Class VIKImain
 
     End Sub
 
-    Private Sub TabPage1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs)
+    Private Sub TabPage1_MouseDown(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles TabPage1.MouseDown
 
         ReleaseCapture()
         Call SendMessage(Me.Handle, 274, 61458, 0)
 
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked
 
         Me.Dispose() '关闭窗口对象
         Me.Close()
@@ -556,7 +556,7 @@ Partial Public Class VIKImain
         Dim i As Integer
         Dim j As Integer
         Dim word As Object
-        Dim incount As Integer = Len(Trim(words)) '字符串总长度确定位置
+        Dim incount As Integer = Len(Trim(Replace(words, " ", ""))) '字符串总长度确定位置
         ' pintabel must already be loaded by pinyingwords; otherwise Tables("pintabel") is
         ' Nothing and this line throws.
         Dim outcount As Integer = MywordDataset.Tables("pintabel").Rows.Count
@@ -571,7 +571,7 @@ Partial Public Class VIKImain
                 Try
                     If InStr(MywordDataset.Tables("pintabel").Rows(j).Item("chinese"), Mid(Trim(Replace(words, " ", "")), i, 1)) Then
 
-                        word = word & Mid(Trim(words), i, 1) & MywordDataset.Tables("pintabel").Rows(j)("pin")
+                        word = word & Mid(Trim(Replace(words, " ", "")), i, 1) & MywordDataset.Tables("pintabel").Rows(j)("pin")
                         Exit For
 
                     End If

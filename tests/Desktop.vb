@@ -1,0 +1,70 @@
+Imports System.IO
+Imports System.Threading
+
+' The program started as a user starts it, on a display of its own, and driven with xdotool: for
+' the jobs that end the program.
+Public Class Desktop
+    Implements IDisposable
+
+    Private ReadOnly display As String
+    Private ReadOnly server As Process
+    Public ReadOnly Program As Process
+
+    Public Sub New()
+        Dim number As Integer = 90
+        Do While File.Exists("/tmp/.X11-unix/X" & number) OrElse File.Exists("/tmp/.X" & number & "-lock")
+            number += 1
+        Loop
+        display = ":" & number
+        server = Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24") With {.UseShellExecute = False})
+        Assert.True(SpinWait.SpinUntil(Function() File.Exists("/tmp/.X11-unix/X" & number), 10000))
+        Dim start As New ProcessStartInfo("mono", "almelin.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        start.EnvironmentVariables("DISPLAY") = display
+        start.EnvironmentVariables("MONO_IOMAP") = "all"
+        Program = Process.Start(start)
+    End Sub
+
+    ' The centre of the window of the control whose text is given, once it is there.
+    Public Function Find(text As String) As Point
+        Dim line As String = Nothing
+        Assert.True(SpinWait.SpinUntil(Function()
+                                           line = Split(Tool("xwininfo", "-root -tree"), vbLf).FirstOrDefault(Function(l) l.Contains("""" & text & """"))
+                                           Return line IsNot Nothing
+                                       End Function, 30000), text)
+        Dim fields() As String = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
+        Dim size() As String = fields(fields.Length - 2).Split("x"c, "+"c)
+        Dim origin() As String = fields(fields.Length - 1).Split("+"c)
+        Return New Point(CInt(origin(1)) + CInt(size(0)) \ 2, CInt(origin(2)) + CInt(size(1)) \ 2)
+    End Function
+
+    Public Sub Click(at As Point)
+        Tool("xdotool", "mousemove " & at.X & " " & at.Y & " click 1")
+        Thread.Sleep(500)
+    End Sub
+
+    Public Sub Key(name As String)
+        Tool("xdotool", "key " & name)
+        Thread.Sleep(300)
+    End Sub
+
+    Public Sub Login()
+        Click(Find("登陆服务器"))
+        Find("单音节练习")
+    End Sub
+
+    Private Function Tool(name As String, arguments As String) As String
+        Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        start.EnvironmentVariables("DISPLAY") = display
+        Using run As Process = Process.Start(start)
+            Dim output As String = run.StandardOutput.ReadToEnd()
+            run.WaitForExit()
+            Return output
+        End Using
+    End Function
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        If Not Program.HasExited Then Program.Kill()
+        server.Kill()
+        server.WaitForExit()
+    End Sub
+End Class
