@@ -935,7 +935,6 @@ Partial Class VIKImain
         Me.Button12.TabIndex = 69
         Me.Button12.Text = "更新数据"
         Me.Button12.UseVisualStyleBackColor = True
-        Me.Button12.Visible = False
         '
         'GroupBox10
         '

@@ -250,7 +250,7 @@ Partial Public Class VIKImain
         ' does not run.
         For i = 0 To UBound(Info)
             '添加文本
-            Listmove.Items.Add(Info(i))
+            Listmove.Items.Add(Info(i).Name)
         Next
     End Sub
 

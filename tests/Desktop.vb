@@ -7,8 +7,8 @@ Public Class Desktop
     Implements IDisposable
 
     Private ReadOnly display As String
-    Private ReadOnly server As Process
-    Public ReadOnly Program As Process
+    Private ReadOnly server As Diagnostics.Process
+    Public ReadOnly Program As Diagnostics.Process
 
     Public Sub New()
         Dim number As Integer = 90
@@ -16,16 +16,16 @@ Public Class Desktop
             number += 1
         Loop
         display = ":" & number
-        server = Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24") With {.UseShellExecute = False})
+        server = Diagnostics.Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24") With {.UseShellExecute = False})
         Assert.True(SpinWait.SpinUntil(Function() File.Exists("/tmp/.X11-unix/X" & number), 10000))
         Dim start As New ProcessStartInfo("mono", "almelin.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
         start.EnvironmentVariables("DISPLAY") = display
         start.EnvironmentVariables("MONO_IOMAP") = "all"
-        Program = Process.Start(start)
+        Program = Diagnostics.Process.Start(start)
     End Sub
 
-    ' The centre of the window of the control whose text is given, once it is there.
-    Public Function Find(text As String) As Point
+    ' Where the window of the control whose text is given stands on the screen, once it is there.
+    Public Function Find(text As String) As Rectangle
         Dim line As String = Nothing
         Assert.True(SpinWait.SpinUntil(Function()
                                            line = Split(Tool("xwininfo", "-root -tree"), vbLf).FirstOrDefault(Function(l) l.Contains("""" & text & """"))
@@ -34,8 +34,13 @@ Public Class Desktop
         Dim fields() As String = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
         Dim size() As String = fields(fields.Length - 2).Split("x"c, "+"c)
         Dim origin() As String = fields(fields.Length - 1).Split("+"c)
-        Return New Point(CInt(origin(1)) + CInt(size(0)) \ 2, CInt(origin(2)) + CInt(size(1)) \ 2)
+        Return New Rectangle(CInt(origin(1)), CInt(origin(2)), CInt(size(0)), CInt(size(1)))
     End Function
+
+    Public Sub Click(text As String)
+        Dim window As Rectangle = Find(text)
+        Click(New Point(window.X + window.Width \ 2, window.Y + window.Height \ 2))
+    End Sub
 
     Public Sub Click(at As Point)
         Tool("xdotool", "mousemove " & at.X & " " & at.Y & " click 1")
@@ -48,14 +53,16 @@ Public Class Desktop
     End Sub
 
     Public Sub Login()
-        Click(Find("登陆服务器"))
+        Find("版本 1.00")
+        Thread.Sleep(1000)
+        Click("登陆服务器")
         Find("单音节练习")
     End Sub
 
     Private Function Tool(name As String, arguments As String) As String
         Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
         start.EnvironmentVariables("DISPLAY") = display
-        Using run As Process = Process.Start(start)
+        Using run As Diagnostics.Process = Diagnostics.Process.Start(start)
             Dim output As String = run.StandardOutput.ReadToEnd()
             run.WaitForExit()
             Return output

@@ -8,7 +8,7 @@ Public Class StartTests
         Using desktop As New Desktop
             desktop.Find("版本 1.00")
             desktop.Find("almelin")
-            desktop.Click(desktop.Find("退出"))
+            desktop.Click("退出")
             Assert.True(desktop.Program.WaitForExit(15000))
         End Using
     End Sub

@@ -79,7 +79,12 @@ Public Module Ui
         Return Split(speech.ToString().Replace(vbCr, ""), vbLf)
     End Function
 
-    ' Whether the voice said the text after the mark (a count of Spoken lines).
+    ' Where the next thing the voice says will stand in Spoken.
+    Public Function NextSpoken() As Integer
+        Return Spoken().Length - 1
+    End Function
+
+    ' Whether the voice said the text after the mark.
     Public Function Said(text As String, Optional mark As Integer = 0) As Boolean
         Return WaitFor(Function() Spoken().Skip(mark).Contains(text))
     End Function
