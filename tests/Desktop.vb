@@ -71,7 +71,7 @@ Public Class Desktop
 
     Public Sub Dispose() Implements IDisposable.Dispose
         If Not Program.HasExited Then Program.Kill()
-        server.Kill()
+        Diagnostics.Process.Start("kill", server.Id.ToString()).WaitForExit()
         server.WaitForExit()
     End Sub
 End Class

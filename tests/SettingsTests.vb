@@ -1,6 +1,7 @@
 ' 系统设置: the voice and its settings, and the engine's own dialogs.
 Public Class SettingsTests
 
+    ' Recognition pauses while the voice speaks.
     <Fact>
     Public Sub TheChosenVoiceRateAndVolumeSpeakTheTestText()
         Dim main As VIKImain = Login()
@@ -20,8 +21,10 @@ Public Class SettingsTests
                 Assert.Equal(40, main.Voice.Volume)
                 main.Testtxt.Text = "测试一下"
                 main.test.PerformClick()
+                Assert.Equal(SpeechLib.SpeechRecoContextState.SRCS_Disabled, main.RecoContext.State)
             End Sub)
         Assert.True(Said("测试一下"))
+        Assert.True(WaitFor(Function() main.RecoContext.State = SpeechLib.SpeechRecoContextState.SRCS_Enabled))
     End Sub
 
     <Fact>

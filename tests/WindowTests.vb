@@ -45,17 +45,22 @@ Public Class WindowTests
         Dim main As VIKImain = Fresh()
         Try
             Show(main, "语音百科")
-            Dim heldDuringSound As Boolean
+            Dim heldDuringSound As Boolean, level As Integer
             Act(Sub()
                     main.Label1.Text = "旧"
                     main.Label2.Text = "旧"
-                    AddHandler main.RecoContext.Recognition, Sub() heldDuringSound = Not main.Button23.Enabled
+                    AddHandler main.RecoContext.Recognition, Sub()
+                                                                 heldDuringSound = Not main.Button23.Enabled
+                                                                 level = main.pb.Value
+                                                             End Sub
                 End Sub)
             Say("你好")
             Assert.True(WaitFor(Function() main.WordLabel.Text = "你好" AndAlso main.Label1.Text = "你好"))
             Act(Sub()
                     Assert.Equal("", main.Label2.Text)
                     Assert.True(heldDuringSound)
+                    Assert.Equal(100, level)
+                    Assert.Equal(0, main.pb.Value)
                     Assert.True(main.Button23.Enabled)
                 End Sub)
         Finally
