@@ -9,19 +9,19 @@ Public Class Desktop
     Private ReadOnly display As String
     Private ReadOnly server As Diagnostics.Process
     Public ReadOnly Program As Diagnostics.Process
+    Private ReadOnly errors As New Text.StringBuilder
 
     Public Sub New()
-        Dim number As Integer = 90
-        Do While File.Exists("/tmp/.X11-unix/X" & number) OrElse File.Exists("/tmp/.X" & number & "-lock")
-            number += 1
-        Loop
-        display = ":" & number
-        server = Diagnostics.Process.Start(New ProcessStartInfo("Xvfb", display & " -screen 0 1280x1024x24") With {.UseShellExecute = False})
-        Assert.True(SpinWait.SpinUntil(Function() File.Exists("/tmp/.X11-unix/X" & number), 10000))
-        Dim start As New ProcessStartInfo("mono", "almelin.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory}
+        server = Diagnostics.Process.Start(New ProcessStartInfo("Xvfb", "-displayfd 1 -noreset -screen 0 1280x1024x24") With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+        AddHandler server.ErrorDataReceived, Sub(sender, e) errors.AppendLine("Xvfb: " & e.Data)
+        server.BeginErrorReadLine()
+        display = ":" & server.StandardOutput.ReadLine()
+        Dim start As New ProcessStartInfo("mono", "almelin.exe") With {.UseShellExecute = False, .WorkingDirectory = AppDomain.CurrentDomain.BaseDirectory, .RedirectStandardError = True}
         start.EnvironmentVariables("DISPLAY") = display
         start.EnvironmentVariables("MONO_IOMAP") = "all"
         Program = Diagnostics.Process.Start(start)
+        AddHandler Program.ErrorDataReceived, Sub(sender, e) errors.AppendLine(e.Data)
+        Program.BeginErrorReadLine()
     End Sub
 
     ' Where the window of the control whose text is given stands on the screen, once it is there.
@@ -30,7 +30,7 @@ Public Class Desktop
         Assert.True(SpinWait.SpinUntil(Function()
                                            line = Split(Tool("xwininfo", "-root -tree"), vbLf).FirstOrDefault(Function(l) l.Contains("""" & text & """"))
                                            Return line IsNot Nothing
-                                       End Function, 30000), text)
+                                       End Function, 30000), text & If(Program.HasExited, " (the program ended: " & errors.ToString() & ")", ""))
         Dim fields() As String = line.Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
         Dim size() As String = fields(fields.Length - 2).Split("x"c, "+"c)
         Dim origin() As String = fields(fields.Length - 1).Split("+"c)
@@ -60,7 +60,7 @@ Public Class Desktop
     End Sub
 
     Private Function Tool(name As String, arguments As String) As String
-        Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+        Dim start As New ProcessStartInfo(name, arguments) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         start.EnvironmentVariables("DISPLAY") = display
         Using run As Diagnostics.Process = Diagnostics.Process.Start(start)
             Dim output As String = run.StandardOutput.ReadToEnd()
