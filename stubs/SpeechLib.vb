@@ -132,7 +132,8 @@ Namespace Global.SpeechLib
             If async Then AddHandler espeak.Exited, Sub() If caller Is Nothing Then RaiseEvent EndStream(number, 0) Else caller.Post(Sub(state) RaiseEvent EndStream(number, 0), Nothing)
             espeak.Start()
             espeak.BeginErrorReadLine()
-            espeak.StandardInput.WriteLine(Text)
+            Dim words() As Byte = System.Text.Encoding.UTF8.GetBytes(Text & vbLf)
+            espeak.StandardInput.BaseStream.Write(words, 0, words.Length)
             espeak.StandardInput.Close()
             If Not async Then
                 espeak.WaitForExit()
