@@ -1,4 +1,3 @@
-Imports System.IO
 Imports System.Threading
 
 ' The program started as a user starts it, on a display of its own, and driven with xdotool: for
