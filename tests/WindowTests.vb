@@ -120,15 +120,18 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub TheSoftwareVersionOpensItsAddress()
+    Public Sub TheLinksOpenTheirAddresses()
         Dim opened As String = Path.Combine(Path.GetTempPath(), "almelin-opened")
         Dim browser As String = Path.Combine(Path.GetTempPath(), "almelin-browser")
         File.WriteAllText(browser, "#!/bin/sh" & vbLf & "echo ""$1"" > " & opened & vbLf)
         Diagnostics.Process.Start("chmod", "+x " & browser).WaitForExit()
-        File.Delete(opened)
         Environment.SetEnvironmentVariable("BROWSER", browser)
-        ClickLink(Login().LinkLabel5)
-        Assert.True(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Trim() = "http://127.0.0.1/"))
+        Dim main As VIKImain = Login()
+        For Each link As KeyValuePair(Of LinkLabel, String) In {New KeyValuePair(Of LinkLabel, String)(main.LinkLabel5, "http://127.0.0.1/"), New KeyValuePair(Of LinkLabel, String)(main.LinkLabel3, "http://www.chinesecourse.example")}
+            File.Delete(opened)
+            ClickLink(link.Key)
+            Assert.True(WaitFor(Function() File.Exists(opened) AndAlso File.ReadAllText(opened).Trim() = link.Value))
+        Next
     End Sub
 
     <Fact>
