@@ -69,6 +69,11 @@ Partial Public NotInheritable Class SplashScreen1
 
             End If
 
+        Else
+            Version.Text = "服务器连接失败"
+            Me.Button1.Enabled = True
+            Me.Button2.Enabled = True
+            serverip.Enabled = True
         End If
 
     End Sub

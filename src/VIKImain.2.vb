@@ -34,11 +34,11 @@ err_Renamed:
                 ' Items store line breaks as "*".
                 Lchinese.Text = Replace(listwords.Items(recordno), "*", vbCrLf)
                 Voice.Speak(Microsoft.VisualBasic.Left(Lchinese.Text, 1), SpeechVoiceSpeakFlags.SVSFlagsAsync)
-                ' Only advances when the label and speech steps succeed. A swallowed exception
-                ' leaves the index unchanged.
+                ' Only advances when the label and speech steps succeed. On an exception the index
+                ' stays unchanged and the error is shown.
                 recordno = recordno + 1
             Catch ex As Exception
-
+                MsgBox(ex.Message)
             End Try
             If RadioButton1.Checked Then
                 heighrecone()
@@ -367,9 +367,9 @@ err_Renamed:
             Exit Sub
 
         End If
-        If Richtrain.Text = "" Then
+        If Richtrain.Text = "" Or Texttitle.Text = "" Or Len(Richtrain.Text) > 500 Then
 
-            Voice.Speak("文章的不能为空", SpeechVoiceSpeakFlags.SVSFlagsAsync)
+            If Richtrain.Text = "" Then Voice.Speak("文章的不能为空", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             If Texttitle.Text = "" Then Voice.Speak("标题不能为空,文章添加不成功,请检查", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             If Len(Richtrain.Text) > 500 Then Voice.Speak("并且文章长度不能超过500字,文章添加不成功,请检查", SpeechVoiceSpeakFlags.SVSFlagsAsync)
         Else
@@ -510,6 +510,7 @@ err_Renamed:
             MyConn.Close()
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
             MyConn.Close()
 
         End Try

@@ -31,7 +31,13 @@ Partial Public Class VIKImain
             MsgBox("服务器连接超时", , "数据传输错误")
             Exit Sub
         End Try
-        cmd.ExecuteNonQuery()
+        Try
+            cmd.ExecuteNonQuery()
+        Catch ex As Exception
+            MsgBox(ex.Message, , "数据传输错误")
+            MyConn.Close()
+            Exit Sub
+        End Try
         '创建数据引擎，OleDbCommand
         '创建连接数据源，OleDbConnection
         '给数据集填充数据，OleDbDataAdapter DataSet都可以连接不同的数据源
@@ -158,8 +164,9 @@ Partial Public Class VIKImain
                 MyConn.Close()
                 GroupBox18.Visible = True
             Catch ex As Exception
-                ' On failure the connection is closed and nothing is shown; GroupBox18 stays
+                ' On failure the error is shown and the connection closed; GroupBox18 stays
                 ' hidden.
+                MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
                 MyConn.Close()
                 Exit Sub
             End Try
@@ -185,6 +192,7 @@ Partial Public Class VIKImain
                 ListBox2.Items.Add(myownwrodsdataset.Tables("changelang").Rows(cout)("mywords") & "→" & myownwrodsdataset.Tables("changelang").Rows(cout)("Mandarn"))
             Next
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
         End Try
     End Sub
 
@@ -260,9 +268,9 @@ Partial Public Class VIKImain
 
         Dim srtFile As String
 
-        ' Replace changes every "rmvb" in the whole path, folders included: "D:\rmvb\a.rmvb"
-        ' becomes "D:\srt\a.srt". path is joined without a separator, so it must end with one.
-        srtFile = Replace(path + Listmove.SelectedItem.ToString(), "rmvb", "srt")
+        ' Only the file's extension becomes "srt", whatever its case. path is joined without a
+        ' separator, so it must end with one.
+        srtFile = path + IO.Path.ChangeExtension(Listmove.SelectedItem.ToString(), "srt")
 
 
         Me.TabIndex = 4

@@ -114,9 +114,8 @@ Partial Public Class VIKImain
         Catch ex As Exception
 
             MyConn.Close()
-            ' Leaving here skips setting TabIndex below, and the recognition handlers branch
-            ' on TabIndex.
-            Exit Sub
+            ' TabIndex below is still set, since the recognition handlers branch on it.
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
 
         End Try
 
@@ -286,6 +285,7 @@ Partial Public Class VIKImain
 
         Catch ex As Exception
 
+            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "服务器连接错误")
             MyConn.Close()
             Exit Sub
         End Try
@@ -446,7 +446,7 @@ Partial Public Class VIKImain
         ' registered input device is taken, and with none registered Item(0) fails.
         myRecognizer.AudioInput = InputDevices.EnumerateTokens.Item(0)
 
-        For intLoop = 0 To SREngines.Items.Count - 1
+        For intLoop = SREngines.Items.Count - 1 To 0 Step -1
             ' Picks the last recognizer whose token id contains 2052, the Windows locale id
             ' for Chinese (PRC), overriding the user's pick. If no id contains it, the default
             ' recognizer stays. Item(intLoop) relies on SREngines listing recognizers in the
@@ -454,8 +454,9 @@ Partial Public Class VIKImain
             If InStr(myRecognizer.GetRecognizers.Item(intLoop).Id, "2052") Then
                 myRecognizer.Recognizer = myRecognizer.GetRecognizers.Item(intLoop)
                 ' Changing SelectedIndex here raises this handler again. That pass selects the
-                ' same item, so it goes no deeper.
+                ' same item and stops there too, so it goes no deeper.
                 SREngines.SelectedIndex = intLoop
+                Exit For
             End If
         Next
 

@@ -25,10 +25,10 @@ Public Class StartTests
     End Sub
 
     <Fact>
-    Public Sub AServerWithoutADatabaseFailsAndGivesTheButtonsBack()
+    Public Sub AServerWithoutADatabaseOrNotAnsweringFailsAndGivesTheButtonsBack()
         Dim servers As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "server.dat")
         Dim kept As String = File.ReadAllText(servers)
-        File.WriteAllText(servers, "127.0.0.1" & vbLf & "127.0.0.2" & vbLf)
+        File.WriteAllText(servers, "127.0.0.1" & vbLf & "127.0.0.2" & vbLf & "nohost.invalid" & vbLf)
         Dim splash As SplashScreen1 = Run(Function() New SplashScreen1)
         Try
             Act(Sub()
@@ -40,6 +40,13 @@ Public Class StartTests
                     splash.Button2.PerformClick()
                 End Sub)
             Assert.True(Message("数据库连接错误"))
+            Act(Sub()
+                    Assert.Equal("服务器连接失败", splash.Version.Text)
+                    Assert.True(splash.Button1.Enabled AndAlso splash.Button2.Enabled AndAlso splash.serverip.Enabled)
+                    splash.serverip.SelectedIndex = 2
+                    splash.Button2.PerformClick()
+                End Sub)
+            Assert.True(Message("服务器nohost.invalid没有响应"))
             Act(Sub()
                     Assert.Equal("服务器连接失败", splash.Version.Text)
                     Assert.True(splash.Button1.Enabled AndAlso splash.Button2.Enabled AndAlso splash.serverip.Enabled)

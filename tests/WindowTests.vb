@@ -69,7 +69,7 @@ Public Class WindowTests
     End Sub
 
     <Fact>
-    Public Sub FeedbackIsStoredOnTheFeedbackServerAndABlankOneRefused()
+    Public Sub FeedbackIsStoredOnTheFeedbackServerAndABlankOrFailedOneShown()
         Dim main As VIKImain = Login()
         Dim kept As String = ConnStr
         Try
@@ -86,6 +86,13 @@ Public Class WindowTests
                 End Sub)
             Assert.True(Said("感谢你对VIKI系列软件的支持"))
             Assert.Equal(1L, Query("select count(*) from users where usersays=?", "很好用"))
+            Query("rename table users to users_kept")
+            Try
+                Act(Sub() main.Button2.PerformClick())
+                Assert.True(Message("数据传输错误: Table 'sqlspeechasr.users' doesn't exist"))
+            Finally
+                Query("rename table users_kept to users")
+            End Try
         Finally
             ConnStr = kept
         End Try
