@@ -49,31 +49,23 @@ Partial Public NotInheritable Class SplashScreen1
         Me.Button2.Enabled = False
         serverip.Enabled = False
         Version.Text = "服务器连接中..."
-        If nettest.nettests() = True Then
-            If nettest.ShowOleDbException() = True Then
-                Version.Text = "服务器连接成功"
-                ' Hidden, not closed, so this form stays alive behind VIKImain.
-                Me.Visible = False
-                Try
-                    My.Forms.VIKImain.Show()
-                Catch ep As Exception
-                    MsgBox(ep.Message)
-                End Try
-            Else
-                Version.Text = "服务器连接失败"
-                Me.Button1.Visible = True
-                Me.Button2.Visible = True
-                Me.Button1.Enabled = True
-                Me.Button2.Enabled = True
-                serverip.Enabled = True
-
-            End If
-
+        If nettest.nettests() = True AndAlso nettest.ShowOleDbException() = True Then
+            Version.Text = "服务器连接成功"
+            ' Hidden, not closed, so this form stays alive behind VIKImain.
+            Me.Visible = False
+            Try
+                My.Forms.VIKImain.Show()
+            Catch ep As Exception
+                MsgBox(ep.Message)
+            End Try
         Else
             Version.Text = "服务器连接失败"
+            Me.Button1.Visible = True
+            Me.Button2.Visible = True
             Me.Button1.Enabled = True
             Me.Button2.Enabled = True
             serverip.Enabled = True
+
         End If
 
     End Sub
