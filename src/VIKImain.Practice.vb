@@ -13,11 +13,11 @@ Partial Public Class VIKImain
 #Region "rectain"
     Private Sub AudioOutputCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioOutputCB.SelectedIndexChanged
         'set audio selection
-        On Error GoTo err_Renamed
+        On Error GoTo Err_Handler
         ' The combo index must follow the order of GetAudioOutputs.
         Voice.AudioOutput = Voice.GetAudioOutputs().Item(AudioOutputCB.SelectedIndex)
         Exit Sub
-err_Renamed:
+Err_Handler:
         MsgBox("设置音频输出接口错误: ")
     End Sub
     Private Sub Button5_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button5.Click
@@ -315,7 +315,7 @@ err_Renamed:
         dublerecordnext()
     End Sub
 
-    Private Sub Button9_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
+    Private Sub Button9_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button9.Click
         dublrecordpre()
     End Sub
 
@@ -330,9 +330,9 @@ err_Renamed:
 
     '使用"用户界面对话框"训练识别引擎
     Private Sub Button11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button11.Click
-        ' Execution falls through into err_Renamed on success too. Err.Number tells the two paths
+        ' Execution falls through into Err_Handler on success too. Err.Number tells the two paths
         ' apart.
-        On Error GoTo err_Renamed
+        On Error GoTo Err_Handler
         Dim TextString As String = LCase(Trim(trainstrings))
         ' trainstrings is filled when an article is selected in ListView3. The check also requires
         ' the article editor to be showing.
@@ -341,7 +341,7 @@ err_Renamed:
         Else
             RecoContext.Recognizer.DisplayUI(Me.Handle.ToInt32, "朗读文章训练", "UserTraining", TextString)
         End If
-err_Renamed:
+Err_Handler:
         If Err.Number <> 0 Then
             ShowErrMsg()
         End If

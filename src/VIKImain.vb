@@ -394,7 +394,7 @@ Partial Public Class VIKImain
 
     End Sub
 
-    Private Sub Button9_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked
+    Private Sub LinkLabel1_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles LinkLabel1.LinkClicked
 
         Me.Dispose() '关闭窗口对象
         Me.Close()
@@ -404,7 +404,7 @@ Partial Public Class VIKImain
     Private Sub SelectTab2()
         TabControl1.SelectedTab = TabPage2
     End Sub
-    Private Sub three()
+    Private Sub SelectTab3()
         TabControl1.SelectedTab = TabPage3
     End Sub
     Private Sub SelectTab4()
@@ -419,11 +419,11 @@ Partial Public Class VIKImain
         TabControl1.SelectedTab = TabPage6
 
     End Sub
-    Private Sub seven()
+    Private Sub SelectTab7()
         TabControl1.SelectedTab = TabPage7
 
     End Sub
-    Private Sub eight()
+    Private Sub SelectTab8()
         TabControl1.SelectedTab = TabPage8
 
     End Sub
