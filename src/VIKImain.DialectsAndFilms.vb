@@ -234,8 +234,7 @@ Partial Public Class VIKImain
                 MsgBox(ex.Message)
             End Try
         Else
-            ' Flag 1 is SVSFlagsAsync, so speaking does not block the form.
-            Voice.Speak(ListBox2.SelectedItem & "暂时还没有方言数据", 1)
+            Voice.Speak(ListBox2.SelectedItem & "暂时还没有方言数据", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             Exit Sub
         End If
 
@@ -365,7 +364,7 @@ Partial Public Class VIKImain
                 answers.Text = answer
                 PlayRange(start, endtime)
             Else
-                Voice.Speak("已经学完了，重新选一部吧", 1)
+                Voice.Speak("已经学完了，重新选一部吧", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -384,7 +383,7 @@ Partial Public Class VIKImain
 
             ' Stepping back stops at cue 1, the first; slot 0 of SRTtitle is empty.
             If _movieIndex <= 1 Then
-                Voice.Speak("再前面就没有了", 1)
+                Voice.Speak("再前面就没有了", SpeechVoiceSpeakFlags.SVSFlagsAsync)
             Else
                 _movieIndex = _movieIndex - 1
                 str = Split(SrtParser.SRTtitle(_movieIndex), "^")
@@ -427,7 +426,7 @@ Partial Public Class VIKImain
         ' Each click reads the next answer. Once newsid reaches the count, clicks do nothing.
         If newsid < ListBox1.Items.Count Then
             insertitem(Label1.Text, ListBox1.Items(newsid))
-            Voice.Speak(ListBox1.Items(newsid), 1)
+            Voice.Speak(ListBox1.Items(newsid), SpeechVoiceSpeakFlags.SVSFlagsAsync)
             newsid = newsid + 1
             Button23.Text = "第" & newsid & "个答案"
         End If

@@ -192,8 +192,8 @@ Err_Handler:
         Next
         RecoContext = recognizer.CreateRecoContext
         myGrammar = RecoContext.CreateGrammar
-        myGrammar.DictationSetState(1)
-        RecoContext.EventInterests = 393215
+        myGrammar.DictationSetState(SpeechRuleState.SGDSActive)
+        RecoContext.EventInterests = SpeechRecoEvents.SREAllEvents
     End Sub
 
 #End Region
