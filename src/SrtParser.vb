@@ -5,7 +5,6 @@ Module SrtParser
         Dim f1, f2, f3 As Integer
         Dim TmpTitle As String = ""
         Dim str1 As String
-        Dim str2 As String = ""
         Dim Filenumber As Integer
         Dim RowNUmber As Integer
         str1 = ""
@@ -102,7 +101,6 @@ Module SrtParser
 
 
         FileClose(Filenumber)
-Exit Function
 End Function
 
 End Module

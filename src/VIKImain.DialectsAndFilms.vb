@@ -73,9 +73,8 @@ Partial Public Class VIKImain
     Private Sub Button10_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button10.Click
         Me.TabIndex = 1
 
-        Dim index, tempindex, i As Integer
+        Dim index, i As Integer
         Dim ra As New Random
-        tempindex = 0
         listwords.Items.Clear()
         TextBox1.Text = ""
         For i = 0 To 99
@@ -94,9 +93,8 @@ Partial Public Class VIKImain
     Private Sub Button16_Click_2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button16.Click
         Me.TabIndex = 2
 
-        Dim index, tempindex, i As Integer
+        Dim index, i As Integer
         Dim ra As New Random
-        tempindex = 0
         Listgrous.Items.Clear()
         TextBox2.Text = ""
         For i = 0 To 99
@@ -202,8 +200,8 @@ Partial Public Class VIKImain
             ' Items are built as "regional→Mandarin", so part 0 is the regional phrase and part 1
             ' the Mandarin text to recognise.
             zhunayi = Split(ListBox2.SelectedItem, "→")
-            Label16.Text = zhunayi(0).ToString
-            WordLabel.Text = zhunayi(1).ToString '转化成语音文本
+            Label16.Text = zhunayi(0)
+            WordLabel.Text = zhunayi(1) '转化成语音文本
 
             Label1.Text = ""
 
@@ -347,7 +345,6 @@ Partial Public Class VIKImain
         Dim str() As String
 
 
-        Dim answer As String
         Try
 
 
@@ -360,8 +357,7 @@ Partial Public Class VIKImain
                 str = Split(SrtParser.SRTtitle(_movieIndex), "^")
                 start = str(0)
                 endtime = str(1)
-                answer = str(2).ToString
-                answers.Text = answer
+                answers.Text = str(2)
                 PlayRange(start, endtime)
             Else
                 Voice.Speak("已经学完了，重新选一部吧", SpeechVoiceSpeakFlags.SVSFlagsAsync)
@@ -375,7 +371,6 @@ Partial Public Class VIKImain
 
     Private Sub Bmovpre_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Bmovpre.Click 'pre
 
-        Dim answer As String
         Dim str() As String
 
         Try
@@ -389,9 +384,7 @@ Partial Public Class VIKImain
                 str = Split(SrtParser.SRTtitle(_movieIndex), "^")
                 start = str(0)
                 endtime = str(1)
-                answer = str(2)
-
-                answers.Text = answer
+                answers.Text = str(2)
                 PlayRange(start, endtime)
 
             End If

@@ -286,8 +286,6 @@ Err_Handler:
     End Sub
 
     Private Sub Button14_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button14.Click
-        Dim i As Integer = 0
-
         Try
             MyDataAdapter = New OleDb.OleDbDataAdapter("select * from doubelwords", MyConn)
             MyDataAdapter.Fill(Mdoubleywords, "doubelwords")

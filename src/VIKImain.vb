@@ -52,7 +52,6 @@ Partial Public Class VIKImain
         ' A missing image file throws here, outside the Try below, and stops the rest of Load.
         Me.BackgroundImage = Bitmap.FromFile(IO.Path.Combine(My.Application.Info.DirectoryPath, "background", "back2.png"))
 
-        Dim i As Integer = 0
         Dim mycom As New OleDbCommand("select * from software", MyConn)
 
         Try
@@ -150,32 +149,16 @@ Partial Public Class VIKImain
         newsid = 0
         respons.Text = ""
 
-        Dim M As Integer = 0
         Dim Alternates As ISpeechPhraseAlternates
-        Dim Alternate As ISpeechPhraseAlternate
         Dim Info As ISpeechPhraseInfo
         Dim Element As ISpeechPhraseElement
-        Dim i As Integer
-        Dim phrasePh As SpPhoneConverter
-        Dim presc As Short
         '得到text
         Alternates = Result.Alternates(8, 0, -1)
-        presc = 0
-        For Each Alternate In Alternates
-            presc = presc + 1
-        Next
         Info = Alternates.Item(0).PhraseInfo
-
-        phrasePh = New SpPhoneConverter
-
-        phrasePh.LanguageId = 2052
-        i = 0
 
         If Not Result.PhraseInfo.Elements Is Nothing Then
             If Result.PhraseInfo.Elements.Count > 0 Then
                 For Each Element In Result.PhraseInfo.Elements
-
-                    i = i + 1
 
                     ' A COM null variant arrives as DBNull, so elements without a
                     ' pronunciation are skipped.
@@ -320,8 +303,6 @@ Partial Public Class VIKImain
     End Sub
 
     Private Sub query2(ByVal querystring As String)
-
-        Dim scrinum As Integer = 0
 
         Dim myans As String = ""
         Dim mycom As New OleDbCommand("select * from chineseask", MyConn)
@@ -515,8 +496,6 @@ Partial Public Class VIKImain
         '_______________________________________________________________________________________________
         listwords.Items.Clear()
 
-        Dim i As Integer = 0
-
         '读取声母表
         Try
 
@@ -618,7 +597,6 @@ Partial Public Class VIKImain
     End Sub
 
     Private Sub Command13_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Command13.Click
-        Dim Str As String
         ' Any error here goes to ShowErrMsg, which ends the whole program.
         On Error GoTo Err_Handler
 
