@@ -10,7 +10,7 @@ Imports WMPLib
 Partial Public Class VIKImain
     Inherits System.Windows.Forms.Form
 
-#Region "rectain"
+#Region "single syllable steps"
     Private Sub AudioOutputCB_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AudioOutputCB.SelectedIndexChanged
         'set audio selection
         On Error GoTo Err_Handler
@@ -75,7 +75,7 @@ Err_Handler:
     End Sub
 
 #End Region
-#Region "dubrecotd"
+#Region "double syllable steps"
     Public Sub dublerecordnext()
         If recordnodoubel >= recordcountdoubel Then
             Voice.Speak("at the end of course", SpeechVoiceSpeakFlags.SVSFlagsAsync)
@@ -348,7 +348,7 @@ Err_Handler:
 
 #End Region
 
-#Region "doslect tabcontrol"
+#Region "article editor and pinyin file"
     Private Sub Button15_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button15.Click
         ' The button caption holds the editor state. "添加文章" opens an empty editor, and any other
         ' caption closes it.
@@ -493,11 +493,11 @@ Err_Handler:
     End Sub
 
     Private Sub citylist()
-        Dim quicklaunsql As New OleDb.OleDbCommand("select * from city", MyConn)
+        Dim citysql As New OleDb.OleDbCommand("select * from city", MyConn)
 
         Try
             MyConn.Open()
-            Dim dr As OleDbDataReader = quicklaunsql.ExecuteReader
+            Dim dr As OleDbDataReader = citysql.ExecuteReader
             While dr.Read
                 Combcity.Items.Add(dr("cityname").ToString())
                 Comselect.Items.Add(dr("cityname").ToString())
