@@ -1,6 +1,6 @@
 Imports System.IO
 
-' Issue 2: the start, the login and leaving from the login form.
+' The start, the login and leaving from the login form.
 Public Class StartTests
 
     <Fact>
